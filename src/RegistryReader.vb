@@ -10,7 +10,7 @@ Public Class RegistryReader
     ''' </summary>
     Public Shared Sub SaveValues(ByRef frm As System.Windows.Forms.Form)
         Dim rs As RegistryKey
-        rs = Registry.LocalMachine.CreateSubKey("Software\AlleRel\Feature_Rename\Settings")
+        rs = Registry.CurrentUser.CreateSubKey("Software\AlleRel\Feature_Rename\Settings")
         Dim ctrl As Windows.Forms.Control
         For Each ctrl In frm.Controls
             If TypeOf ctrl Is GroupBox Then
@@ -25,6 +25,7 @@ Public Class RegistryReader
             End If
 
         Next
+        rs.Close()
 
     End Sub '---------------------------------------------------------------------------------------------------------------
     ''' <summary>
@@ -32,8 +33,9 @@ Public Class RegistryReader
     ''' </summary>
     Public Shared Sub SaveKeyChm(ByRef keyName As String, ByRef PathName As String)
         Dim rs As RegistryKey
-        rs = Registry.LocalMachine.CreateSubKey("Software\AlleRel\Feature_Rename\Settings")
+        rs = Registry.CurrentUser.CreateSubKey("Software\AlleRel\Feature_Rename\Settings")
         rs.SetValue(keyName, PathName)
+        rs.Close()
     End Sub '--------------------------------------------------------------------------------------------------------------
     ''' <summary>
     ''' Only the RadioButton whose Name equals keyName is written. If no such control sits directly
@@ -41,7 +43,7 @@ Public Class RegistryReader
     ''' </summary>
     Public Shared Sub SaveKeyValue(ByRef frm As System.Windows.Forms.Form, ByRef keyName As String)
         Dim rs As RegistryKey
-        rs = Registry.LocalMachine.CreateSubKey("Software\AlleRel\Feature_Rename\Settings")
+        rs = Registry.CurrentUser.CreateSubKey("Software\AlleRel\Feature_Rename\Settings")
         Dim ctrl As Windows.Forms.Control
         For Each ctrl In frm.Controls
             If TypeOf ctrl Is GroupBox Then
@@ -55,6 +57,7 @@ Public Class RegistryReader
                 Next
             End If
         Next
+        rs.Close()
     End Sub '--------------------------------------------------------------------------------------------------------------
     ''' <summary>
     ''' A missing key and a missing value both read as True, so every option counts as on until it
@@ -62,9 +65,10 @@ Public Class RegistryReader
     ''' </summary>
     Public Shared Function GetRegValue(ByRef keyName As String) As Boolean
         Dim rs As RegistryKey
-        rs = Registry.LocalMachine.OpenSubKey("Software\AlleRel\Feature_Rename\Settings")
+        rs = Registry.CurrentUser.OpenSubKey("Software\AlleRel\Feature_Rename\Settings")
         If rs Is Nothing Then Return True
         GetRegValue = CType(rs.GetValue(keyName, True),Boolean)
+        rs.Close()
     End Function
     '---------------------------------------------------------------------------------------------------------
     Public Shared Sub SetForm(ByRef frm As System.Windows.Forms.Form)
@@ -72,7 +76,9 @@ Public Class RegistryReader
         ' nothing stored, every RadioButton is checked in turn, and the last one visited in a
         ' GroupBox stays selected when checking it clears its siblings.
         Dim rs As RegistryKey
-        rs = Registry.LocalMachine.OpenSubKey("Software\AlleRel\Feature_Rename\Settings")
+        rs = Registry.CurrentUser.OpenSubKey("Software\AlleRel\Feature_Rename\Settings")
+        ' Nothing saved yet: the designer defaults stay.
+        If rs Is Nothing Then Return
         Dim ctrl As Windows.Forms.Control
         For Each ctrl In frm.Controls
             If TypeOf ctrl Is GroupBox Then
@@ -86,5 +92,6 @@ Public Class RegistryReader
                 Next
             End If
         Next
+        rs.Close()
     End Sub
 End Class

@@ -225,8 +225,11 @@ Public Class StandardAddInServer
     Sub Deactivate() Implements Inventor.ApplicationAddInServer.Deactivate
 
         ' Release objects.
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(m_FeatureRenameBtn)
+        If Not m_FeatureRenameBtn Is Nothing Then System.Runtime.InteropServices.Marshal.ReleaseComObject(m_FeatureRenameBtn)
         m_FeatureRenameBtn = Nothing
+
+        System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ModelingEvents)
+        m_ModelingEvents = Nothing
 
         System.Runtime.InteropServices.Marshal.ReleaseComObject(m_userInterfaceEvents)
         m_userInterfaceEvents = Nothing
@@ -314,6 +317,7 @@ Public Class StandardAddInServer
         Finally
 
             If Not interfaceCategories Is Nothing Then interfaceCategories.Close()
+            If Not descriptionKey Is Nothing Then descriptionKey.Close()
             If Not classKey Is Nothing Then classKey.Close()
             If Not keys Is Nothing Then keys.Close()
         End Try

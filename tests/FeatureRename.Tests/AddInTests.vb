@@ -73,6 +73,8 @@ Public Class AddInTests
                        Sub(box) Assert.True(box.Checked))
 
             session.Choose("btnApply", "optOff", "optEnable", "optTilde", "-chkCut")
+            ' Kept in the user's own hive, which a user without administrator rights can write.
+            Assert.Equal("True", Registry.CurrentUser.OpenSubKey("Software\AlleRel\Feature_Rename\Settings").GetValue("optOff"))
             Dim reopened = session.OpenSettings()
             Assert.True(InventorSession.Find(Of RadioButton)(reopened, "optOff").Checked)
             Assert.True(InventorSession.Find(Of RadioButton)(reopened, "optEnable").Checked)
@@ -87,7 +89,7 @@ Public Class AddInTests
         Using session As New InventorSession()
             session.Choose("btnCancel", "optOff")
             Assert.Empty(System.Windows.Forms.Application.OpenForms.OfType(Of Feature_Rename.FeatureRenameSettings))
-            Assert.Null(Registry.LocalMachine.OpenSubKey("Software\AlleRel\Feature_Rename\Settings"))
+            Assert.Null(Registry.CurrentUser.OpenSubKey("Software\AlleRel\Feature_Rename\Settings"))
         End Using
     End Sub
 

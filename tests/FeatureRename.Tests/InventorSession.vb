@@ -15,7 +15,7 @@ Public Class InventorSession
     Public ReadOnly Inventor As New Inventor.Application
 
     Public Sub New(Optional ByVal style As InterfaceStyleEnum = InterfaceStyleEnum.kRibbonInterface)
-        Registry.LocalMachine.DeleteSubKeyTree("Software\AlleRel\Feature_Rename\Settings", False)
+        Registry.CurrentUser.DeleteSubKeyTree("Software\AlleRel\Feature_Rename\Settings", False)
         Inventor.MainFrameHWND = Window.Handle.ToInt32()
         Inventor.ActiveDocument = Part
         Inventor.UserInterfaceManager.InterfaceStyle = style
