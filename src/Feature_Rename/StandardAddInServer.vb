@@ -76,12 +76,12 @@ Public Class StandardAddInServer
 
             ' The large icon follows the interface style: 32 pixels for the ribbon and 24 for
             ' classic. If the style query throws, the classic size is kept.
-            Dim m_toolbarIconPixelSize As Integer = 24
+            Dim toolbarIconPixelSize As Integer = 24
             Try
                 If m_inventorApplication.UserInterfaceManager.InterfaceStyle = InterfaceStyleEnum.kRibbonInterface Then
-                    m_toolbarIconPixelSize = 32
+                    toolbarIconPixelSize = 32
                 Else
-                    m_toolbarIconPixelSize = 24
+                    toolbarIconPixelSize = 24
                 End If
             Catch ex As Exception
 
@@ -92,7 +92,7 @@ Public Class StandardAddInServer
             ' The small icon is always 16 pixels. The button definition takes IPictureDisp, hence
             ' the conversion.
             Dim ico16 As stdole.IPictureDisp = IconToIPicture(New Drawing.Icon(My.Resources.Feature_Rename_Master, 16, 16))
-            Dim ico24 As stdole.IPictureDisp = IconToIPicture(New Drawing.Icon(My.Resources.Feature_Rename_Master, m_toolbarIconPixelSize, m_toolbarIconPixelSize))
+            Dim icoLarge As stdole.IPictureDisp = IconToIPicture(New Drawing.Icon(My.Resources.Feature_Rename_Master, toolbarIconPixelSize, toolbarIconPixelSize))
 
             ' Inventor rejects a second definition with the same internal name, so this name must
             ' stay unique. The client id ties the definition to this add-in's CLSID.
@@ -101,7 +101,7 @@ Public Class StandardAddInServer
                                                                 CommandTypesEnum.kFileOperationCmdType, _
                                                                 addInCLSIDString(), _
                                                                 "Opens Feature Rename Config Dialog", _
-                                                                "Opens Feature Rename Config Dialog", ico16, ico24, _
+                                                                "Opens Feature Rename Config Dialog", ico16, icoLarge, _
                                                                 ButtonDisplayEnum.kDisplayTextInLearningMode)
 
 
@@ -147,22 +147,22 @@ Public Class StandardAddInServer
         ' -----
         ' Add a button to the ribbon
         '-------
-        Dim pratRibbon As Ribbon
+        Dim partRibbon As Ribbon
         ' The ribbon, tab and panel names must match Inventor's Part ribbon. A missing one throws,
         ' and Activate then falls back to the classic interface.
-        pratRibbon = m_inventorApplication.UserInterfaceManager.Ribbons("Part")
+        partRibbon = m_inventorApplication.UserInterfaceManager.Ribbons("Part")
 
         ' Get the Tab object for the new ribbon.
         Dim oRibbonTab As RibbonTab
-        oRibbonTab = pratRibbon.RibbonTabs("id_TabModel")
+        oRibbonTab = partRibbon.RibbonTabs("id_TabModel")
 
         ' Get the RibbonPanel object from the tab
-        Dim tpRibbonPanel As RibbonPanel
-        tpRibbonPanel = oRibbonTab.RibbonPanels("id_PanelP_ModelModify")
+        Dim oRibbonPanel As RibbonPanel
+        oRibbonPanel = oRibbonTab.RibbonPanels("id_PanelP_ModelModify")
 
         ' Small icon with its text shown. This also runs after a ribbon reset to put the button
         ' back.
-        tpRibbonPanel.CommandControls.AddButton(m_FeatureRenameBtn, False, True)
+        oRibbonPanel.CommandControls.AddButton(m_FeatureRenameBtn, False, True)
     End Sub
 
     ''' <summary>
