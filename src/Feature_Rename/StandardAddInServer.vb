@@ -502,9 +502,7 @@ Inventor.NameValueMap) Handles m_userInterfaceEvents.OnResetRibbonInterface
         ' Renaming runs only when optAuto is stored as True or is absent, only after the change,
         ' and only in part documents. The setting is read on every event, so changes saved in the
         ' dialog apply without reloading.
-        Dim KeyName As String
-        KeyName = "optAuto"
-        If RegistryReader.GetRegValue(KeyName) Then
+        If RegistryReader.GetRegValue("optAuto") Then
             If BeforeOrAfter = EventTimingEnum.kAfter Then
                 If DocumentObject.DocumentType = DocumentTypeEnum.kPartDocumentObject Then
 
@@ -521,9 +519,7 @@ Inventor.NameValueMap) Handles m_userInterfaceEvents.OnResetRibbonInterface
         Handles m_ModelingEvents.OnNewFeature
 
         ' Same checks as OnFeatureChange, applied to newly created features.
-        Dim KeyName As String
-        KeyName = "optAuto"
-        If RegistryReader.GetRegValue(KeyName) Then
+        If RegistryReader.GetRegValue("optAuto") Then
             If BeforeOrAfter = EventTimingEnum.kAfter Then
                 If DocumentObject.DocumentType = DocumentTypeEnum.kPartDocumentObject Then
 
